@@ -570,7 +570,7 @@ Namespace ASP
             Me.updatePanel1 = panel
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control10))
             panel.ID = "updatePanel1"
-            CType(panel, IAttributeAccessor).SetAttribute("style", "padding-top: 39px;")
+            TryCast(CObj(panel), IAttributeAccessor)?.SetAttribute("style", "padding-top: 39px;")
             Return panel
         End Function
 
