@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Builds the site and starts it: PostgreSQL on 127.0.0.1:5433, fastcgi-mono-server4 on 127.0.0.1:9001, nginx on 127.0.0.1:8080.
+# Builds the site (client libraries from npm, then App.dll) and starts it: PostgreSQL on 127.0.0.1:5433, fastcgi-mono-server4 on 127.0.0.1:9001, nginx on 127.0.0.1:8080.
 # A new database gets the schema and the sample data. Servers already running are left as they are. Stop with ./stop.sh.
 set -euo pipefail
 cd "$(dirname "$0")"
@@ -10,6 +10,11 @@ PSQL=(psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -p 5433 -U postgres)
 as_postgres() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
 running() { [ -f "$1" ] && kill -0 "$(head -n 1 "$1")" 2>/dev/null; }
 
+npm install --no-audit --no-fund --silent
+mkdir -p src/jqueryui/js src/jqueryui/css/cupertino
+cp node_modules/jquery/dist/jquery.min.js node_modules/jquery-ui/dist/jquery-ui.min.js src/jqueryui/js/
+cp node_modules/jquery-ui/dist/themes/cupertino/jquery-ui.min.css src/jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css
+cp -r node_modules/jquery-ui/dist/themes/cupertino/images src/jqueryui/css/cupertino/
 dotnet build src/App.vbproj -nologo -v:q
 mkdir -p "$RUN/nginx-temp"
 

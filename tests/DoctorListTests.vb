@@ -38,6 +38,17 @@ Public Class DoctorListTests
     End Sub
 
     <Fact>
+    Public Sub DepartmentLookupOffersTheDepartmentsWhoseNameHoldsTheTerm()
+        Using client As New HttpClient()
+            Dim lookup = Function(term As String) client.GetStringAsync(PageClient.PageUrl.Replace("ConfidentialDataHidingDoctorsList.aspx",
+                                                                            "DepartmentLookup.ashx?term=" & Uri.EscapeDataString(term))).Result
+            Assert.Contains("{""code"":""TST1"",""name"":""Test Surgery""}", lookup("t SURG"))
+            Assert.DoesNotContain("TST2", lookup("t SURG"))
+            Assert.Equal("[]", lookup("no such department"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SearchAndSaveWithAnEmptyDepartmentBoxWarn()
         Using page As New PageClient()
             page.Search("", "TST1")

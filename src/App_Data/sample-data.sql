@@ -12,4 +12,7 @@ INSERT INTO doctor (do_code, do_name, dp_code, sp_code) VALUES
     ('D005', 'Dr. Leela Nair', 'ORTH', 'JNTR'), ('D006', 'Dr. Arun Kumar', 'PAED', 'NEON'),
     ('D007', 'Dr. Meera Pillai', 'PAED', 'NEON'), ('D008', 'Dr. Rahul Varma', 'GMED', 'DIAB'),
     ('D009', 'Dr. Fathima Ali', 'GMED', 'DIAB'), ('D010', 'Dr. George Philip', 'CARD', 'ECHO'),
-    ('D011', 'Dr. Divya Shenoy', 'CARD', 'INTC'), ('D012', 'Dr. Kiran Das', 'CARD', 'ECHO');
+    ('D011', 'Dr. Divya Shenoy', 'CARD', 'INTC'), ('D012', 'Dr. Kiran Das', 'CARD', 'ECHO'),
+    ('D013', 'Dr. Nisha Kurian', 'CARD', 'INTC'), ('D014', 'Dr. Paul Abraham', 'CARD', 'ECHO'),
+    ('D015', 'Dr. Rekha Iyer', 'CARD', 'INTC'), ('D016', 'Dr. Sunil Joseph', 'CARD', 'ECHO'),
+    ('D017', 'Dr. Tara Warrier', 'CARD', 'INTC');

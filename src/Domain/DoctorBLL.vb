@@ -1,5 +1,3 @@
-Imports Cylaza.Mediware.CAS.Core
-
 Namespace Cylaza.Mediware.CAS.Domain
     Public Class DoctorBLL
 
@@ -29,6 +27,15 @@ Namespace Cylaza.Mediware.CAS.Domain
                 " WHERE 1 = 1 " & whereClause & " ORDER BY doctor.do_name"
             Using connection = OpenConnection(), command As New NpgsqlCommand(sql, connection)
                 command.Parameters.AddWithValue("depCode", depCode)
+                Return Fill(command)
+            End Using
+        End Function
+
+        ' The departments whose name holds the given text.
+        Public Function GetDepartmentList(ByVal term As String) As DataTable
+            Using connection = OpenConnection(), command As New NpgsqlCommand("SELECT dp_code AS code, dp_name AS name FROM department" &
+                " WHERE strpos(lower(dp_name), lower(@term)) > 0 ORDER BY dp_name", connection)
+                command.Parameters.AddWithValue("term", term)
                 Return Fill(command)
             End Using
         End Function
