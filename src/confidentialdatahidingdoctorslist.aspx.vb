@@ -137,6 +137,7 @@ Public Class EMR_ConfidentialDataHidingDoctorsList
         Catch ex As Exception
             Dim objGen As New GenFunction
             objGen.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name + " , " & "Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to save');", False)
         End Try
 
     End Sub

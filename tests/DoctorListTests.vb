@@ -82,6 +82,20 @@ Public Class DoctorListTests
     End Sub
 
     <Fact>
+    Public Sub ASaveThatCannotReadARestrictionsDateFails()
+        Using page As New PageClient()
+            page.Search("Test Surgery", "TST1")
+            page.Tick("Dr. Test Beta", False)
+            For Each field As String In page.Fields.Keys.Where(Function(name) name.EndsWith("$hdnEntDate")).ToList()
+                page.Fields(field) = "not a date"
+            Next
+            page.PostBack("btnSave")
+            Assert.Contains("ShowError('Error','Failed to save');", page.Html)
+        End Using
+        Assert.Equal(1L, Execute("SELECT count(*) FROM doctor_data_hiding WHERE do_code = 'TST02' AND cancel_date IS NULL"))
+    End Sub
+
+    <Fact>
     Public Sub SavingWithNothingTickedOrUntickedAsksForADoctor()
         Using page As New PageClient()
             page.Search("Test Radiology", "TST2")

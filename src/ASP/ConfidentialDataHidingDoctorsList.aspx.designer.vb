@@ -145,7 +145,7 @@ Namespace ASP
             input.TemplateControl = Me
             CType(input, IAttributeAccessor).SetAttribute("type", "text")
             input.ID = "txtSearchDepartment"
-            CType(input, IAttributeAccessor).SetAttribute("placeorder", "Search Department")
+            CType(input, IAttributeAccessor).SetAttribute("placeholder", "Search Department")
             CType(input, IAttributeAccessor).SetAttribute("style", " margin-left: 14px; width: 55%;")
             CType(input, IAttributeAccessor).SetAttribute("autocomplete", "off")
             Return input
