@@ -95,31 +95,31 @@ Public Class EMR_ConfidentialDataHidingDoctorsList
 
     Sub SaveData()
         Dim lstDocList As New List(Of String)
-        Dim lstDoctorCancelisit As New List(Of DoctorDto)
+        Dim lstDoctorCancelList As New List(Of DoctorDto)
         Dim objDoc As New DoctorBLL
         Dim dto As New DoctorDto
         Dim chkHiddenValue As Integer = 0
         Try
             With rptConfDataHidingDocList
                 For intCount As Integer = 0 To .Items.Count - 1
-                    Dim dtocCode As String
+                    Dim docCode As String
                     Dim chkDocSelect As New HtmlInputCheckBox
                     chkDocSelect = DirectCast(.Items.Item(intCount).FindControl("chkHideDocSelect"), HtmlInputCheckBox)
                     If chkDocSelect.Value = "Y" And chkDocSelect.Checked = False Then
-                        Dim objdocteroncancel As New DoctorDto
-                        objdocteroncancel.cancelDoCode = DirectCast(.Items(intCount).FindControl("hdnchkDocSelect"), HiddenField).Value
-                        objdocteroncancel.cancelDepCode = DirectCast(.Items(intCount).FindControl("hdnchkDepCode"), HiddenField).Value
-                        objdocteroncancel.cancelUsCode = DirectCast(.Items(intCount).FindControl("hdnUsCode"), HiddenField).Value
-                        objdocteroncancel.cancelEntDate = CDate(DirectCast(.Items(intCount).FindControl("hdnEntDate"), HiddenField).Value)
-                        objdocteroncancel.cancelDhcMhCode = DirectCast(.Items(intCount).FindControl("hdnDhcMhCode"), HiddenField).Value
-                        objdocteroncancel.cancelDhdEditDate = CDate(DirectCast(.Items(intCount).FindControl("hdnDhdEditDate"), HiddenField).Value)
-                        lstDoctorCancelisit.Add(objdocteroncancel)
+                        Dim objDoctorCancel As New DoctorDto
+                        objDoctorCancel.cancelDoCode = DirectCast(.Items(intCount).FindControl("hdnchkDocSelect"), HiddenField).Value
+                        objDoctorCancel.cancelDepCode = DirectCast(.Items(intCount).FindControl("hdnchkDepCode"), HiddenField).Value
+                        objDoctorCancel.cancelUsCode = DirectCast(.Items(intCount).FindControl("hdnUsCode"), HiddenField).Value
+                        objDoctorCancel.cancelEntDate = CDate(DirectCast(.Items(intCount).FindControl("hdnEntDate"), HiddenField).Value)
+                        objDoctorCancel.cancelDhcMhCode = DirectCast(.Items(intCount).FindControl("hdnDhcMhCode"), HiddenField).Value
+                        objDoctorCancel.cancelDhdEditDate = CDate(DirectCast(.Items(intCount).FindControl("hdnDhdEditDate"), HiddenField).Value)
+                        lstDoctorCancelList.Add(objDoctorCancel)
                         chkHiddenValue = 1
                     End If
 
                     If chkDocSelect.Checked = True Then
-                        dtocCode = DirectCast(.Items(intCount).FindControl("hdnchkDocSelect"), HiddenField).Value
-                        lstDocList.Add(dtocCode)
+                        docCode = DirectCast(.Items(intCount).FindControl("hdnchkDocSelect"), HiddenField).Value
+                        lstDocList.Add(docCode)
                     End If
                 Next
             End With
@@ -127,7 +127,7 @@ Public Class EMR_ConfidentialDataHidingDoctorsList
             If lstDocList.Count = 0 And chkHiddenValue = 0 Then
                 RunScript("ShowError('Warning','Please select a doctor');", False)
             Else
-                If objDoc.SetConfidentialDataHidingDocList(lstDocList, hidDepartmentCode.Value, lstDoctorCancelisit) Then
+                If objDoc.SetConfidentialDataHidingDocList(lstDocList, hidDepartmentCode.Value, lstDoctorCancelList) Then
                     RunScript("ShowError('Info','Data saved successfully');", False)
                     GetDoctorsList()
                 Else
