@@ -63,7 +63,7 @@ Public Class EMR_ConfidentialDataHidingDoctorsList
 
     Private Sub GetDoctorsList()
         Dim BLL As New DoctorBLL
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Dim whereClause As String = ""
 
         whereClause = whereClause & " AND  department.dp_code='" & hidDepartmentCode.Value.Trim.Replace("'", "''") & "' "
@@ -97,13 +97,12 @@ Public Class EMR_ConfidentialDataHidingDoctorsList
         Dim lstDocList As New List(Of String)
         Dim lstDoctorCancelList As New List(Of DoctorDto)
         Dim objDoc As New DoctorBLL
-        Dim dto As New DoctorDto
         Dim chkHiddenValue As Integer = 0
         Try
             With rptConfDataHidingDocList
                 For intCount As Integer = 0 To .Items.Count - 1
                     Dim docCode As String
-                    Dim chkDocSelect As New HtmlInputCheckBox
+                    Dim chkDocSelect As HtmlInputCheckBox
                     chkDocSelect = DirectCast(.Items.Item(intCount).FindControl("chkHideDocSelect"), HtmlInputCheckBox)
                     If chkDocSelect.Value = "Y" And chkDocSelect.Checked = False Then
                         Dim objDoctorCancel As New DoctorDto
@@ -135,8 +134,7 @@ Public Class EMR_ConfidentialDataHidingDoctorsList
                 End If
             End If
         Catch ex As Exception
-            Dim objGen As New GenFunction
-            objGen.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name + " , " & "Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name + " , " & "Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             RunScript("ShowError('Error','Failed to save');", False)
         End Try
 
